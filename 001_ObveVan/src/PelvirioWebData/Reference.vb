@@ -5,6 +5,10 @@ Imports System.Xml.Serialization
 
 Namespace PelvirioWebData
 
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub GetFlightClassNameCompletedEventHandler(ByVal sender As Object, ByVal e As GetFlightClassNameCompletedEventArgs)
+
     ''' <summary>
     ''' DebuggerStepThrough makes the debugger step over these members, so breakpoints in them are
     ''' skipped while stepping. DesignerCategory("code") makes the IDE open the file as code rather
@@ -46,6 +50,10 @@ Namespace PelvirioWebData
         End Property
     End Class
 
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub GetFlightClassAndCabinNameCompletedEventHandler(ByVal sender As Object, ByVal e As GetFlightClassAndCabinNameCompletedEventArgs)
+
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
@@ -84,6 +92,10 @@ Namespace PelvirioWebData
         End Property
     End Class
 
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub GetCarrierHostCompletedEventHandler(ByVal sender As Object, ByVal e As GetCarrierHostCompletedEventArgs)
+
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
@@ -104,6 +116,10 @@ Namespace PelvirioWebData
             End Get
         End Property
     End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub GetCarrierDecodeCompletedEventHandler(ByVal sender As Object, ByVal e As GetCarrierDecodeCompletedEventArgs)
 
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
@@ -126,6 +142,10 @@ Namespace PelvirioWebData
         End Property
     End Class
 
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub GetEquipmentDecodeCompletedEventHandler(ByVal sender As Object, ByVal e As GetEquipmentDecodeCompletedEventArgs)
+
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
@@ -146,6 +166,10 @@ Namespace PelvirioWebData
             End Get
         End Property
     End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub GetHotelChainDecodeCompletedEventHandler(ByVal sender As Object, ByVal e As GetHotelChainDecodeCompletedEventArgs)
 
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
@@ -168,6 +192,10 @@ Namespace PelvirioWebData
         End Property
     End Class
 
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub GetCarVendorDecodeCompletedEventHandler(ByVal sender As Object, ByVal e As GetCarVendorDecodeCompletedEventArgs)
+
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
@@ -188,6 +216,10 @@ Namespace PelvirioWebData
             End Get
         End Property
     End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub GetCarTypeDecodeCompletedEventHandler(ByVal sender As Object, ByVal e As GetCarTypeDecodeCompletedEventArgs)
 
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
@@ -210,6 +242,10 @@ Namespace PelvirioWebData
         End Property
     End Class
 
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub GetTravelPortDecodedCompletedEventHandler(ByVal sender As Object, ByVal e As GetTravelPortDecodedCompletedEventArgs)
+
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
@@ -230,6 +266,10 @@ Namespace PelvirioWebData
             End Get
         End Property
     End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub GetCityPortDecodedCompletedEventHandler(ByVal sender As Object, ByVal e As GetCityPortDecodedCompletedEventArgs)
 
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
@@ -252,6 +292,10 @@ Namespace PelvirioWebData
         End Property
     End Class
 
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub GetCityFromTravelPortDecodeCompletedEventHandler(ByVal sender As Object, ByVal e As GetCityFromTravelPortDecodeCompletedEventArgs)
+
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
@@ -273,6 +317,10 @@ Namespace PelvirioWebData
         End Property
     End Class
 
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub GetCountryCodeFromTravelOrCityPortCompletedEventHandler(ByVal sender As Object, ByVal e As GetCountryCodeFromTravelOrCityPortCompletedEventArgs)
+
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
@@ -293,6 +341,10 @@ Namespace PelvirioWebData
             End Get
         End Property
     End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub isPCCAuthorisedCompletedEventHandler(ByVal sender As Object, ByVal e As isPCCAuthorisedCompletedEventArgs)
 
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
@@ -319,6 +371,10 @@ Namespace PelvirioWebData
         End Property
     End Class
 
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub isPCCAuthorisedWithResponseCompletedEventHandler(ByVal sender As Object, ByVal e As isPCCAuthorisedWithResponseCompletedEventArgs)
+
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
@@ -343,6 +399,10 @@ Namespace PelvirioWebData
             End Get
         End Property
     End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub TrackTelMeFareFinderCompletedEventHandler(ByVal sender As Object, ByVal e As TrackTelMeFareFinderCompletedEventArgs)
 
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
@@ -371,6 +431,10 @@ Namespace PelvirioWebData
         End Property
     End Class
 
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub UpdateFlightClassNamesCompletedEventHandler(ByVal sender As Object, ByVal e As UpdateFlightClassNamesCompletedEventArgs)
+
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code")>  _
@@ -395,6 +459,10 @@ Namespace PelvirioWebData
             End Get
         End Property
     End Class
+
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0")>  _
+    Public Delegate Sub UpdateHostedCarriersCompletedEventHandler(ByVal sender As Object, ByVal e As UpdateHostedCarriersCompletedEventArgs)
 
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
