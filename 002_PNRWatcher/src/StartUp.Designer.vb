@@ -31,6 +31,7 @@ Partial Class StartUp
         Me.tb_CurrentDB = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.btn_Tables = New System.Windows.Forms.Button()
+        Me.btn_Configuration = New System.Windows.Forms.Button()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -133,11 +134,22 @@ Partial Class StartUp
         Me.btn_Tables.Text = "Maintain &Tables"
         Me.btn_Tables.UseVisualStyleBackColor = False
         '
+        'btn_Configuration
+        '
+        Me.btn_Configuration.BackColor = System.Drawing.SystemColors.Control
+        Me.btn_Configuration.Location = New System.Drawing.Point(71, 234)
+        Me.btn_Configuration.Name = "btn_Configuration"
+        Me.btn_Configuration.Size = New System.Drawing.Size(128, 23)
+        Me.btn_Configuration.TabIndex = 14
+        Me.btn_Configuration.Text = "&Configuration"
+        Me.btn_Configuration.UseVisualStyleBackColor = False
+        '
         'StartUp
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.SystemColors.Window
         Me.ClientSize = New System.Drawing.Size(560, 279)
+        Me.Controls.Add(Me.btn_Configuration)
         Me.Controls.Add(Me.btn_Tables)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.tb_CurrentDB)
@@ -169,6 +181,7 @@ Partial Class StartUp
     Friend WithEvents tb_CurrentDB As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents btn_Tables As System.Windows.Forms.Button
+    Friend WithEvents btn_Configuration As System.Windows.Forms.Button
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents lblVersion As System.Windows.Forms.Label
 End Class

@@ -93,7 +93,7 @@ Public Class StartUp
     End Sub
 
 
-    Private Sub btn_Configuration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_Configuration_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Configuration.Click
         Dim frmConfig As New Config
         Me.Hide()
         frmConfig.ShowDialog()
