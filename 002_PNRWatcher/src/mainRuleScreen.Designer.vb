@@ -146,7 +146,7 @@ Partial Class mainRuleScreen
         Me.txtFilterPhrase.Location = New System.Drawing.Point(428, 378)
         Me.txtFilterPhrase.Name = "txtFilterPhrase"
         Me.txtFilterPhrase.Size = New System.Drawing.Size(100, 20)
-        Me.txtFilterPhrase.TabIndex = 7
+        Me.txtFilterPhrase.TabIndex = 0
         '
         'btn_Clone
         '

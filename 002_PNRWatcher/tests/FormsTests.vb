@@ -18,7 +18,6 @@ Public Class FormsTests
     <Fact>
     Public Sub EachForm_OpensAndShowsItsControls()
         mainRuleScreen.ruleData = New RuleClass
-        database.Execute("INSERT INTO rules (Rulename, xpath) VALUES ('r1', 'A')")
         Dim rules As New mainRuleScreen With {.pageType = "rules", .tablename = "rules", .sqlString = "SELECT * FROM rules ORDER BY Rulename;"}
         For Each form As Form In {New StartUp, New Config, New CreateRule, New MultiLineEditor, New CreateTable, New createUser, rules}
             form.Show()
