@@ -48,7 +48,7 @@ Public Class mainRuleScreen
     Private Sub btn_close_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btn_close.Click
         Dim db As New dbFunctions
         db.UpdateDB(data, tablename, sqlString)
-        Me.Dispose() 'Close this window
+        Me.Close() 'Close this window
     End Sub
 
 
