@@ -134,7 +134,7 @@ Public Class CreateTable
                     If ruleChanges3.Tables(tableName).Rows.Count > 0 Then
                         For Each row As DataRow In ruleChanges3.Tables(tableName).Rows
                             row.BeginEdit()
-                            row(2) = Convert.ToString(row(2)).Replace("(?" & originalTableName, "?)(?" & tb_Table_Name.Text & "?)")
+                            row(2) = Convert.ToString(row(2)).Replace("($" & originalTableName & "$)", "($" & tb_Table_Name.Text & "$)")
                             row.EndEdit()
                         Next
                         myDBF.UpdateDB(ruleChanges3, tableName, stmt2)
