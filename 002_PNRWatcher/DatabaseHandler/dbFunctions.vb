@@ -101,20 +101,17 @@ Public Class dbFunctions
                 existing.Add(row("TABLE_NAME"))
             Next
             For Each table In Schema
-                Dim columns = From column In table.Value Select "[" & column.Substring(0, column.IndexOf(" ")) & "]" & column.Substring(column.IndexOf(" "))
                 If Not existing.Contains(table.Key) Then
-                    Execute(connection, "CREATE TABLE [" & table.Key & "] (" & String.Join(", ", columns) & ")")
+                    Execute(connection, "CREATE TABLE [" & table.Key & "] (" & String.Join(", ", table.Value.Select(AddressOf QuotedDefinition)) & ")")
                 Else
-                    For Each column In table.Value
-                        If Not existing.Contains(table.Key & "." & column.Substring(0, column.IndexOf(" "))) Then
-                            Execute(connection, "ALTER TABLE [" & table.Key & "] ADD COLUMN [" & column.Substring(0, column.IndexOf(" ")) & "]" & column.Substring(column.IndexOf(" ")))
-                        End If
+                    For Each column In table.Value.Where(Function(definition) Not existing.Contains(table.Key & "." & ColumnName(definition)))
+                        Execute(connection, "ALTER TABLE [" & table.Key & "] ADD COLUMN " & QuotedDefinition(column))
                     Next
                 End If
             Next
             Using count As DbCommand = CreateCommand(connection, "SELECT COUNT(*) FROM Commands")
                 If CInt(count.ExecuteScalar()) = 0 Then
-                    Dim settings = Schema("Commands").Skip(1).Select(Function(column) column.Substring(0, column.IndexOf(" "))).ToArray
+                    Dim settings = Schema("Commands").Skip(1).Select(AddressOf ColumnName).ToArray
                     Using insert As DbCommand = CreateCommand(connection, "INSERT INTO Commands ([" & String.Join("], [", settings) & "]) VALUES (" & String.Join(", ", settings.Select(Function(s) "?")) & ")")
                         For Each setting In settings
                             Dim parameter As DbParameter = insert.CreateParameter()
@@ -127,6 +124,17 @@ Public Class dbFunctions
             End Using
         End Using
     End Sub
+
+    Private Shared Function ColumnName(ByVal definition As String) As String
+        Return definition.Split(" "c)(0)
+    End Function
+
+    ''' <summary>
+    ''' A column definition of the schema with its name quoted, e.g. [Rulename] TEXT(255).
+    ''' </summary>
+    Private Shared Function QuotedDefinition(ByVal definition As String) As String
+        Return "[" & ColumnName(definition) & "]" & definition.Substring(ColumnName(definition).Length)
+    End Function
 
     Private Shared Sub Execute(ByVal connection As DbConnection, ByVal sql As String)
         Using command As DbCommand = CreateCommand(connection, sql)
