@@ -415,7 +415,7 @@ Public Class mainRuleScreen
                     'The data has changed and is not blank.
                     'Now we need to update any rules and Users to this name change
                     Dim oldDeptSql As String = Convert.ToString(dtgrid_rules.Item(dtgrid_rules.CurrentRowIndex, 1)).Replace("'", "''")
-                    Dim UserSQL = "Select Users.ID, Users.Department FROM Users WHERE Users!Department Like '%" & oldDeptSql & "%';"
+                    Dim UserSQL = "Select Users.ID, Users.Department FROM Users WHERE Users!Department = '" & oldDeptSql & "';"
                     Dim RuleSQL = "SELECT rules.ID, rules.Department FROM rules WHERE (rules!Department Like '%?#?" & oldDeptSql & "?#?%' or rules!Department Like '" & oldDeptSql & "?#?%');"
                     Dim associatedUsersData = db.getDataFromDB(UserSQL, tablename, Nothing, False)
                     Dim associatedRuleData = db.getDataFromDB(RuleSQL, tablename, Nothing, False)
@@ -437,9 +437,9 @@ Public Class mainRuleScreen
                     If associatedRuleData.Tables(tablename).Rows.Count > 0 Then
                         For Each row As DataRow In associatedRuleData.Tables(tablename).Rows
                             Dim rulestring As String = row("Department")
-                            ' Every occurrence of the old name in the combined department string
-                            ' is replaced, not only whole entries.
-                            rulestring = rulestring.Replace(dtgrid_rules.Item(Item, 1), newDeptName)
+                            ' Only whole entries of the combined department string are replaced,
+                            ' so a longer name that holds the old one stays as it is.
+                            rulestring = String.Join("?#?", From entry In rulestring.Split(New String() {"?#?"}, StringSplitOptions.None) Select If(entry = Convert.ToString(dtgrid_rules.Item(Item, 1)), newDeptName, entry))
                             row.BeginEdit()
                             row("Department") = rulestring
                             row.EndEdit()
@@ -548,7 +548,7 @@ Public Class mainRuleScreen
                     Dim newRow As DataRow
                     newRow = data.Tables(tablename).NewRow
                     newRow("LookUpTableName") = createlookuptable.tb_Table_Name.Text
-                    Dim tableLines() As String = (From line In createlookuptable.tb_TableData.Lines Where Not String.IsNullOrEmpty(line.Trim) Select line.Trim).ToArray
+                    Dim tableLines() As String = (From line In createlookuptable.tb_TableData.Lines Where Not String.IsNullOrEmpty(line.Trim) Select line.Trim.Replace(",", "")).ToArray
                     newRow("LookUpTableData") = String.Join(",", tableLines)
                     data.Tables(tablename).Rows.Add(newRow)
                 End If
