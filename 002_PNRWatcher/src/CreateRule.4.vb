@@ -39,9 +39,9 @@ Partial Public Class CreateRule
 
 #Region "Operator Changes"
     Private Sub cb_Operators_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cb_Operators.KeyPress
-        ' Enter in the operator list commits the condition only for operators 2 and 3. 13 is the
-        ' carriage return code.
-        If Asc(e.KeyChar) = 13 And (cb_Operators.SelectedIndex = 2 Or cb_Operators.SelectedIndex = 3) Then
+        ' Enter in the operator list commits the condition only for operators 3 and 4, which take
+        ' no value. 13 is the carriage return code.
+        If Asc(e.KeyChar) = 13 And (cb_Operators.SelectedIndex = 3 Or cb_Operators.SelectedIndex = 4) Then
             AddToCondition()
             e.Handled = True
         End If
@@ -182,6 +182,8 @@ Partial Public Class CreateRule
             ' when the operator changes. Only the operator token is written.
             If cb_Operators.SelectedIndex = "3" Or cb_Operators.SelectedIndex = "4" Then
                 txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex)
+            ElseIf cb_TableNames.Visible = True Then
+                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + Chr(34) + "$" & cb_TableNames.SelectedValue & "$" + Chr(34)
             Else
                 txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + Chr(34) + txt_Criteria.Text + Chr(34)
             End If
@@ -198,6 +200,8 @@ Partial Public Class CreateRule
             txt_RuleCondition.Select(selStart, oldTableNameStart - selStart + 2)
             If cb_Operators.SelectedIndex = "11" Or cb_Operators.SelectedIndex = "12" Then
                 txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + Chr(34) + "$" & cb_TableNames.SelectedValue & "$" + Chr(34)
+            ElseIf cb_Operators.SelectedIndex = "3" Or cb_Operators.SelectedIndex = "4" Then
+                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex)
             Else
                 txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + Chr(34) + txt_Criteria.Text + Chr(34)
             End If

@@ -39,6 +39,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub RuleBuilder_ConditionTurnsIntoValidXPathAndBack()
+        database.Execute("INSERT INTO lookUpTables (LookUpTableName, LookUpTableData) VALUES ('PORTS', 'LHR,JFK')")
         Using rule As New CreateRule
             rule.Show()
             Assert.Equal({"GeneralPNRData", "Names", "AirSegments", "Remarks"}, rule.tree_BFStructure.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
@@ -48,6 +49,17 @@ Public Class FormsTests
             Call New Xml.XmlDocument().XPath2SelectNodes("//PNRBFRetrieve[" & xpath & "]")
             Assert.True(Invoke(rule, "ValidateXpath", xpath))
             Assert.Equal(condition, CStr(Invoke(rule, "RevertXPath", xpath)).TrimEnd())
+            ' A table criterion changed to Exists, which takes no value, keeps no quoted value;
+            ' changed back, it takes the table chosen in the list.
+            rule.txt_RuleCondition.Text = "<DepartureAirport> [T] ""$PORTS$"""
+            rule.txt_RuleCondition.Select(19, 3)
+            rule.cb_Operators.SelectedIndex = 3
+            Invoke(rule, "btn_UpdateOp_Click", rule, EventArgs.Empty)
+            Assert.Equal("<DepartureAirport> [E]", rule.txt_RuleCondition.Text)
+            rule.txt_RuleCondition.Select(19, 3)
+            rule.cb_Operators.SelectedIndex = 11
+            Invoke(rule, "btn_UpdateOp_Click", rule, EventArgs.Empty)
+            Assert.Equal("<DepartureAirport> [T] ""$PORTS$""", rule.txt_RuleCondition.Text)
         End Using
     End Sub
 
