@@ -500,6 +500,9 @@ Public Class mainRuleScreen
                 If dtgrid_rules.Item(Item, 17) IsNot DBNull.Value Then
                     ruleData.ruleEnd = CDate(dtgrid_rules.Item(Item, 17))
                 End If
+                ruleData.action1Secret = dtgrid_rules.Item(Item, 18)
+                ruleData.action2Secret = dtgrid_rules.Item(Item, 19)
+                ruleData.action3Secret = dtgrid_rules.Item(Item, 20)
 
                 Dim cloneRuleForm As New CreateRule
                 cloneRuleForm.screenMode = "Clone"
