@@ -148,8 +148,9 @@ Partial Public Class CreateRule
         End Select
         ' XML Handoff takes a directory, so a folder picker is used instead of a file picker.
         If actionType = "XML Handoff" Then
-            FolderBrowserDialog1.ShowDialog()
-            targetTextBox.Text = FolderBrowserDialog1.SelectedPath
+            If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                targetTextBox.Text = FolderBrowserDialog1.SelectedPath
+            End If
         Else
             Select Case actionType
                 Case Is = "Open Word Document"
@@ -163,10 +164,11 @@ Partial Public Class CreateRule
             End Select
             OpenFileDialog1.Multiselect = False
             ' FileName is reset so an earlier choice is not offered again. If the dialog is
-            ' cancelled, FileName stays empty and the target box is cleared.
+            ' cancelled, the target box keeps its text.
             OpenFileDialog1.FileName = ""
-            OpenFileDialog1.ShowDialog()
-            targetTextBox.Text = OpenFileDialog1.FileName
+            If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                targetTextBox.Text = OpenFileDialog1.FileName
+            End If
         End If
     End Sub
     Private Sub multiLineEdit_Click(sender As Object, e As EventArgs) Handles btn_MultiLine1.Click, btn_MultiLine2.Click, btn_MultiLine3.Click
@@ -195,6 +197,7 @@ Partial Public Class CreateRule
                     txt_ActionArg3.Text = ed.txt_MultiLineInput.Text.Replace(Chr(13) & Chr(10), "\r\n")
                 End If
         End Select
+        ed.Dispose()
     End Sub
 
     Private Sub btnInsertTableName_Click(sender As Object, e As EventArgs) Handles btnInsertTableName.Click
