@@ -147,7 +147,7 @@ Partial Public Class CreateRule
             tc_rules.SelectedTab = tp_details
             txt_RuleName.Focus()
             Return False
-        ElseIf txt_RuleName.Text.Trim(" ") = "" Then
+        ElseIf txt_Description.Text.Trim(" ") = "" Then
             MessageBox.Show("No rule description has been entered", "Criteria Missing", MessageBoxButtons.OK)
             Return False
         ElseIf lb_Department.SelectedValue = "" Then

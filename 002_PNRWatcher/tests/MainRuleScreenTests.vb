@@ -51,6 +51,7 @@ Public Class MainRuleScreenTests
             rule.Show()
             rule.txt_RuleCondition.Text = "<RecordLocator> [=] ""ABC123"""
             rule.txt_RuleName.Text = "Record check"
+            rule.txt_Description.Text = "Record locator check"
             rule.lb_Department.ClearSelected()
             rule.lb_Department.SelectedIndex = 1
             FormsTests.Invoke(rule, "lb_Department_Leave", rule, EventArgs.Empty)
