@@ -550,7 +550,7 @@ Partial Public Class CreateRule
                         End If
                     End If
                         'here we find the XML annotation for the action
-                        cryptic += "<" + xmlDoc.SelectSingleNode("//*[@xpath='" + attribute + "']").Name + "> "
+                        cryptic += "<" + xmlDoc.SelectSingleNode("//*[@xpath=" + If(attribute.Contains("'"), """" + attribute + """", "'" + attribute + "'") + "]").Name + "> "
                         ' The name lookup just above needs an options element whose xpath
                         ' attribute equals the gathered text exactly. With no match,
                         ' SelectSingleNode returns Nothing and .Name throws into the Catch,
