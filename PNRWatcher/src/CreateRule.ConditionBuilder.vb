@@ -251,7 +251,7 @@ Partial Public Class CreateRule
 #End Region
 
 #Region "Edit Operator Back Click"
-    Private Sub btn_EditOpBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_UpdateOpBack.Click
+    Private Sub btn_UpdateOpBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_UpdateOpBack.Click
         TurnOnScreenItems()
         ResetScreen()
         btn_UpdateOp.Visible = False
@@ -264,7 +264,7 @@ Partial Public Class CreateRule
     ''' This runs on MouseDown so that the ContextMenu matching the selected token is in place
     ''' before the right-click menu appears. Tokens are told apart by their delimiters.
     ''' </summary>
-    Private Sub txt_RuleCondition_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txt_RuleCondition.MouseDown
+    Private Sub txt_RuleCondition_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txt_RuleCondition.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Right And txt_RuleCondition.SelectionLength > 0 Then
             Dim selStart As Integer = txt_RuleCondition.SelectionStart
             Dim selLen As Integer = txt_RuleCondition.SelectionLength
