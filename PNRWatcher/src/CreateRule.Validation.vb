@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports System.Xml.XPath
 Imports DatabaseHandler
-Imports XPath2
+Imports Wmhelp.XPath2
 
 Partial Public Class CreateRule
     Inherits System.Windows.Forms.Form
