@@ -25,10 +25,10 @@ Public Class RuleClass
                 value += ";"
             End If
             ' Check for simple triggers, such as "E"
-            Dim reLexicon = "/(?<NonRegexTrigger>(E|ER|ET|EM|EL|TKP|HB\:|RNEX|QEB))/"
-            Dim reEvaluator = "${NonRegexTrigger}"
-            If Regex.IsMatch(value, reLexicon) Then
-                value = Regex.Replace(value, reLexicon, reEvaluator)
+            Dim triggerPattern = "/(?<NonRegexTrigger>(E|ER|ET|EM|EL|TKP|HB\:|RNEX|QEB))/"
+            Dim triggerReplacement = "${NonRegexTrigger}"
+            If Regex.IsMatch(value, triggerPattern) Then
+                value = Regex.Replace(value, triggerPattern, triggerReplacement)
             End If
             Me._triggers = value
         End Set

@@ -56,90 +56,90 @@ Public Class CreateTable
             If Not String.IsNullOrEmpty(originalTableName) And Not String.IsNullOrEmpty(tableName) Then
                 If MessageBox.Show("You have renamed the table, do you wish to update all rules with the new table name?", "Update Rules", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     Dim myDBF As New dbFunctions
-                    Dim stm As String
+                    Dim xpathSql As String
                     ' Single quotes are doubled so the old name can sit inside the SQL literals,
                     ' e.g. O'HARE becomes O''HARE. The Replace calls below use the raw name.
                     Dim safeName As String = originalTableName.Replace("'", "''")
 
                     '############ Doing additional stuff for TBL! activity ############
                     'Update Rules that use the TBL! values
-                    stm = "SELECT rules.ID, rules.Rulename, rules.xpath FROM rules WHERE rules!xpath LIKE '%$" & safeName & "$%';"
+                    xpathSql = "SELECT rules.ID, rules.Rulename, rules.xpath FROM rules WHERE rules!xpath LIKE '%$" & safeName & "$%';"
                     ' The same SELECT is handed to UpdateDB so the edited rows are written back
                     ' through the query they came from.
-                    Dim ruleChanges As DataSet = myDBF.getDataFromDB(stm, tableName, Nothing, False)
+                    Dim xpathRules As DataSet = myDBF.getDataFromDB(xpathSql, tableName, Nothing, False)
                     ' When nothing matches, the write-back is skipped but the DataSet is still
                     ' disposed.
-                    If ruleChanges.Tables(tableName).Rows.Count > 0 Then
-                        For Each row As DataRow In ruleChanges.Tables(tableName).Rows
+                    If xpathRules.Tables(tableName).Rows.Count > 0 Then
+                        For Each row As DataRow In xpathRules.Tables(tableName).Rows
                             row.BeginEdit()
                             ' Paths mark a table as $name$, so renaming TBLA to TBLB turns $TBLA$
                             ' into $TBLB$.
                             row(2) = Convert.ToString(row(2)).Replace("$" & originalTableName & "$", "$" & tb_Table_Name.Text & "$")
                             row.EndEdit()
                         Next
-                        myDBF.UpdateDB(ruleChanges, tableName, stm)
+                        myDBF.UpdateDB(xpathRules, tableName, xpathSql)
                     End If
-                    ruleChanges.Dispose()
+                    xpathRules.Dispose()
 
                     '########## Doing called renamed table ##########
-                    Dim stmt As String
+                    Dim action1Sql As String
                     'Update Rules that use the SELECT FROM anywhere
-                    stmt = "SELECT rules.ID, rules.Rulename, rules.actionargs1 FROM rules WHERE rules!actiontype1 = 'Select From Table' AND rules!actionargs1 LIKE '%?#?" & safeName & "%';"
+                    action1Sql = "SELECT rules.ID, rules.Rulename, rules.actionargs1 FROM rules WHERE rules!actiontype1 = 'Select From Table' AND rules!actionargs1 LIKE '%?#?" & safeName & "%';"
                     ' Select From Table arguments mark the table after ?#?. Each of the three
                     ' action slots is matched against its own actiontype column.
-                    Dim ruleChanges2 As DataSet = myDBF.getDataFromDB(stmt, tableName, Nothing, False)
-                    If ruleChanges2.Tables(tableName).Rows.Count > 0 Then
-                        For Each row As DataRow In ruleChanges2.Tables(tableName).Rows
+                    Dim action1Rules As DataSet = myDBF.getDataFromDB(action1Sql, tableName, Nothing, False)
+                    If action1Rules.Tables(tableName).Rows.Count > 0 Then
+                        For Each row As DataRow In action1Rules.Tables(tableName).Rows
                             row.BeginEdit()
                             row(2) = Convert.ToString(row(2)).Replace("?#?" & originalTableName, "?#?" & tb_Table_Name.Text)
                             row.EndEdit()
                         Next
-                        myDBF.UpdateDB(ruleChanges2, tableName, stmt)
+                        myDBF.UpdateDB(action1Rules, tableName, action1Sql)
                     End If
-                    ruleChanges2.Dispose()
+                    action1Rules.Dispose()
 
-                    Dim stmt4 As String
+                    Dim action2Sql As String
                     'Update Rules that use the SELECT FROM anywhere
-                    stmt4 = "SELECT rules.ID, rules.Rulename, rules.actionargs2 FROM rules WHERE rules!actiontype2 = 'Select From Table' AND rules!actionargs2 LIKE '%?#?" & safeName & "%';"
-                    Dim ruleChanges5 As DataSet = myDBF.getDataFromDB(stmt4, tableName, Nothing, False)
-                    If ruleChanges5.Tables(tableName).Rows.Count > 0 Then
-                        For Each row As DataRow In ruleChanges5.Tables(tableName).Rows
+                    action2Sql = "SELECT rules.ID, rules.Rulename, rules.actionargs2 FROM rules WHERE rules!actiontype2 = 'Select From Table' AND rules!actionargs2 LIKE '%?#?" & safeName & "%';"
+                    Dim action2Rules As DataSet = myDBF.getDataFromDB(action2Sql, tableName, Nothing, False)
+                    If action2Rules.Tables(tableName).Rows.Count > 0 Then
+                        For Each row As DataRow In action2Rules.Tables(tableName).Rows
                             row.BeginEdit()
                             row(2) = Convert.ToString(row(2)).Replace("?#?" & originalTableName, "?#?" & tb_Table_Name.Text)
                             row.EndEdit()
                         Next
-                        myDBF.UpdateDB(ruleChanges5, tableName, stmt4)
+                        myDBF.UpdateDB(action2Rules, tableName, action2Sql)
                     End If
-                    ruleChanges5.Dispose()
+                    action2Rules.Dispose()
 
-                    Dim stmt5 As String
+                    Dim action3Sql As String
                     'Update Rules that use the SELECT FROM anywhere
-                    stmt5 = "SELECT rules.ID, rules.Rulename, rules.actionargs3 FROM rules WHERE rules!actiontype3 = 'Select From Table' AND rules!actionargs3 LIKE '%?#?" & safeName & "%';"
-                    Dim ruleChanges6 As DataSet = myDBF.getDataFromDB(stmt5, tableName, Nothing, False)
-                    If ruleChanges6.Tables(tableName).Rows.Count > 0 Then
-                        For Each row As DataRow In ruleChanges6.Tables(tableName).Rows
+                    action3Sql = "SELECT rules.ID, rules.Rulename, rules.actionargs3 FROM rules WHERE rules!actiontype3 = 'Select From Table' AND rules!actionargs3 LIKE '%?#?" & safeName & "%';"
+                    Dim action3Rules As DataSet = myDBF.getDataFromDB(action3Sql, tableName, Nothing, False)
+                    If action3Rules.Tables(tableName).Rows.Count > 0 Then
+                        For Each row As DataRow In action3Rules.Tables(tableName).Rows
                             row.BeginEdit()
                             row(2) = Convert.ToString(row(2)).Replace("?#?" & originalTableName, "?#?" & tb_Table_Name.Text)
                             row.EndEdit()
                         Next
-                        myDBF.UpdateDB(ruleChanges6, tableName, stmt5)
+                        myDBF.UpdateDB(action3Rules, tableName, action3Sql)
                     End If
-                    ruleChanges6.Dispose()
+                    action3Rules.Dispose()
 
                     '######### Doing triggers ########
-                    Dim stmt2 As String
+                    Dim triggerSql As String
                     'Update all Triggers that are on the table name
-                    stmt2 = "SELECT rules.ID, rules.Rulename, rules.Triggers FROM rules WHERE rules!Triggers LIKE '%($" & safeName & "$)%';"
-                    Dim ruleChanges3 As DataSet = myDBF.getDataFromDB(stmt2, tableName, Nothing, False)
-                    If ruleChanges3.Tables(tableName).Rows.Count > 0 Then
-                        For Each row As DataRow In ruleChanges3.Tables(tableName).Rows
+                    triggerSql = "SELECT rules.ID, rules.Rulename, rules.Triggers FROM rules WHERE rules!Triggers LIKE '%($" & safeName & "$)%';"
+                    Dim triggerRules As DataSet = myDBF.getDataFromDB(triggerSql, tableName, Nothing, False)
+                    If triggerRules.Tables(tableName).Rows.Count > 0 Then
+                        For Each row As DataRow In triggerRules.Tables(tableName).Rows
                             row.BeginEdit()
                             row(2) = Convert.ToString(row(2)).Replace("($" & originalTableName & "$)", "($" & tb_Table_Name.Text & "$)")
                             row.EndEdit()
                         Next
-                        myDBF.UpdateDB(ruleChanges3, tableName, stmt2)
+                        myDBF.UpdateDB(triggerRules, tableName, triggerSql)
                     End If
-                    ruleChanges3.Dispose()
+                    triggerRules.Dispose()
 
                     myDBF = Nothing
                 End If

@@ -597,7 +597,7 @@ Public Class mainRuleScreen
     ''' </summary>
     Private Sub dtGridPopulate(ByVal tablename As String)
         Dim myDataGridTableStyle As New DataGridTableStyle()
-        Dim asc As Short
+        Dim column As Short
 
         dtgrid_rules.TableStyles.Add(myDataGridTableStyle)
         myDataGridTableStyle.MappingName = tablename
@@ -612,8 +612,8 @@ Public Class mainRuleScreen
                 gb_RuleList.Text = " Select Rule or click Create"
                 'Ensure the other coloumns are hidden
                 'TableStyleisation
-                For asc = 2 To 24
-                    myDataGridTableStyle.GridColumnStyles(asc).Width = 0
+                For column = 2 To 24
+                    myDataGridTableStyle.GridColumnStyles(column).Width = 0
                 Next
                 ' With the grid 847 wide, column 1 gets (847 - 30 - 325) * 0.5 = 246, and column
                 ' 12 gets (847 - 45 - 325) * 0.5, rounded to 238.
