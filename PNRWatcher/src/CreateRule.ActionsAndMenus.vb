@@ -179,22 +179,22 @@ Partial Public Class CreateRule
                 ' strings do not interpret escapes. They become real CR LF pairs for editing and
                 ' are turned back on OK. For example, "Line1\r\nLine2" (14 chars) edits as two
                 ' lines. Cancel leaves the argument unchanged.
-                ed.txt_MultiLineInput.Text = txt_ActionArg1.Text.Replace("\r\n", Chr(13) & Chr(10))
+                ed.txt_MultiLineInput.Text = txt_ActionArg1.Text.Replace("\r\n", ControlChars.CrLf)
                 ed.txt_MultiLineInput.SelectionLength = 0
                 If ed.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    txt_ActionArg1.Text = ed.txt_MultiLineInput.Text.Replace(Chr(13) & Chr(10), "\r\n")
+                    txt_ActionArg1.Text = ed.txt_MultiLineInput.Text.Replace(ControlChars.CrLf, "\r\n")
                 End If
             Case Is = "2"
-                ed.txt_MultiLineInput.Text = txt_ActionArg2.Text.Replace("\r\n", Chr(13) & Chr(10))
+                ed.txt_MultiLineInput.Text = txt_ActionArg2.Text.Replace("\r\n", ControlChars.CrLf)
                 ed.txt_MultiLineInput.SelectionLength = 0
                 If ed.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    txt_ActionArg2.Text = ed.txt_MultiLineInput.Text.Replace(Chr(13) & Chr(10), "\r\n")
+                    txt_ActionArg2.Text = ed.txt_MultiLineInput.Text.Replace(ControlChars.CrLf, "\r\n")
                 End If
             Case Is = "3"
-                ed.txt_MultiLineInput.Text = txt_ActionArg3.Text.Replace("\r\n", Chr(13) & Chr(10))
+                ed.txt_MultiLineInput.Text = txt_ActionArg3.Text.Replace("\r\n", ControlChars.CrLf)
                 ed.txt_MultiLineInput.SelectionLength = 0
                 If ed.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    txt_ActionArg3.Text = ed.txt_MultiLineInput.Text.Replace(Chr(13) & Chr(10), "\r\n")
+                    txt_ActionArg3.Text = ed.txt_MultiLineInput.Text.Replace(ControlChars.CrLf, "\r\n")
                 End If
         End Select
         ed.Dispose()

@@ -40,8 +40,8 @@ Partial Public Class CreateRule
 #Region "Operator Changes"
     Private Sub cb_Operators_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cb_Operators.KeyPress
         ' Enter in the operator list commits the condition only for operators 3 and 4, which take
-        ' no value. 13 is the carriage return code.
-        If Asc(e.KeyChar) = 13 And (cb_Operators.SelectedIndex = 3 Or cb_Operators.SelectedIndex = 4) Then
+        ' no value.
+        If e.KeyChar = ControlChars.Cr And (cb_Operators.SelectedIndex = 3 Or cb_Operators.SelectedIndex = 4) Then
             AddToCondition()
             e.Handled = True
         End If
@@ -130,7 +130,7 @@ Partial Public Class CreateRule
 
 #Region "Criteria input changes"
     Private Sub txt_Criteria_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Criteria.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If e.KeyChar = ControlChars.Cr Then
             AddToCondition()
             e.Handled = True
         End If
@@ -180,12 +180,12 @@ Partial Public Class CreateRule
         If txt_RuleCondition.SelectedText = "[E]" Or txt_RuleCondition.SelectedText = "[!E]" Then
             ' Operators 3 and 4 take no value, matching the disabled criteria box set for them
             ' when the operator changes. Only the operator token is written.
-            If cb_Operators.SelectedIndex = "3" Or cb_Operators.SelectedIndex = "4" Then
+            If cb_Operators.SelectedIndex = 3 Or cb_Operators.SelectedIndex = 4 Then
                 txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex)
             ElseIf cb_TableNames.Visible = True Then
-                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + Chr(34) + "$" & cb_TableNames.SelectedValue & "$" + Chr(34)
+                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + ControlChars.Quote + "$" & cb_TableNames.SelectedValue & "$" + ControlChars.Quote
             Else
-                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + Chr(34) + txt_Criteria.Text + Chr(34)
+                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + ControlChars.Quote + txt_Criteria.Text + ControlChars.Quote
             End If
         ElseIf txt_RuleCondition.SelectedText = "[T]" Or txt_RuleCondition.SelectedText = "[!T]" Then
             Dim selStart As Integer = txt_RuleCondition.SelectionStart
@@ -194,16 +194,16 @@ Partial Public Class CreateRule
             ' The table form is [T] "$name$". selEnd skips the space and the opening quote, and
             ' the search finds the closing $" pair. For [T] "$ABC$" selected at 0 with length 3,
             ' selEnd is 5, the pair is found at 9, and 9 - 0 + 2 = 11 selects the whole criterion.
-            Dim oldTableNameStart As Integer = txt_RuleCondition.Text.IndexOf("$" + Chr(34), selEnd + 1)
+            Dim oldTableNameStart As Integer = txt_RuleCondition.Text.IndexOf("$" + ControlChars.Quote, selEnd + 1)
             ' The selection now covers the operator and its quoted table name, so both are
             ' replaced together.
             txt_RuleCondition.Select(selStart, oldTableNameStart - selStart + 2)
-            If cb_Operators.SelectedIndex = "11" Or cb_Operators.SelectedIndex = "12" Then
-                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + Chr(34) + "$" & cb_TableNames.SelectedValue & "$" + Chr(34)
-            ElseIf cb_Operators.SelectedIndex = "3" Or cb_Operators.SelectedIndex = "4" Then
+            If cb_Operators.SelectedIndex = 11 Or cb_Operators.SelectedIndex = 12 Then
+                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + ControlChars.Quote + "$" & cb_TableNames.SelectedValue & "$" + ControlChars.Quote
+            ElseIf cb_Operators.SelectedIndex = 3 Or cb_Operators.SelectedIndex = 4 Then
                 txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex)
             Else
-                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + Chr(34) + txt_Criteria.Text + Chr(34)
+                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + ControlChars.Quote + txt_Criteria.Text + ControlChars.Quote
             End If
         Else
             If txt_Criteria.Visible = True And txt_Criteria.Enabled = True Then
@@ -222,16 +222,16 @@ Partial Public Class CreateRule
             ' and the search starts after it. For [=] "ABC" at 0 with length 3, selEnd is 4, the
             ' closing quote is at 8, and 9 characters are selected. The first quote after the
             ' opening one ends the value.
-            Dim oldValueEnd As Integer = txt_RuleCondition.Text.IndexOf(Chr(34), selEnd + 1)
+            Dim oldValueEnd As Integer = txt_RuleCondition.Text.IndexOf(ControlChars.Quote, selEnd + 1)
             txt_RuleCondition.Select(selStart, oldValueEnd - selStart + 1)
-            If cb_Operators.SelectedIndex = "3" Or cb_Operators.SelectedIndex = "4" Then
+            If cb_Operators.SelectedIndex = 3 Or cb_Operators.SelectedIndex = 4 Then
                 txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex)
             ElseIf cb_TableNames.Visible = True Then
                 ' The table list stands in for the text box, and its value is written as
                 ' "$value$".
-                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + Chr(34) + "$" & cb_TableNames.SelectedValue & "$" + Chr(34)
+                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + ControlChars.Quote + "$" & cb_TableNames.SelectedValue & "$" + ControlChars.Quote
             Else
-                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + Chr(34) + txt_Criteria.Text + Chr(34)
+                txt_RuleCondition.SelectedText = WorkOutOp(cb_Operators.SelectedIndex) + " " + ControlChars.Quote + txt_Criteria.Text + ControlChars.Quote
             End If
         End If
         btn_Add.Visible = True
@@ -286,9 +286,9 @@ Partial Public Class CreateRule
                 txt_RuleCondition.ContextMenu = RCMenu_AndOr
             ElseIf selText.StartsWith("[T]") Or selText.StartsWith("[!T]") Then
                 txt_RuleCondition.ContextMenu = RCMenu_TableDetails
-            ElseIf (selText.StartsWith(Chr(34) + "$") And selText.EndsWith("$" + Chr(34))) Then
+            ElseIf (selText.StartsWith(ControlChars.Quote + "$") And selText.EndsWith("$" + ControlChars.Quote)) Then
                 Exit Sub
-            ElseIf selText.StartsWith(Chr(34)) And selText.EndsWith(Chr(34)) And Not prevTxt.Contains("P]") Then
+            ElseIf selText.StartsWith(ControlChars.Quote) And selText.EndsWith(ControlChars.Quote) And Not prevTxt.Contains("P]") Then
                 txt_RuleCondition.ContextMenu = RCMenu_Constant
             ElseIf selText.StartsWith("[") And selText.EndsWith("]") Then
                 txt_RuleCondition.ContextMenu = RCMenu_Operator
@@ -390,7 +390,7 @@ Partial Public Class CreateRule
             TurnOnScreenItems()
             ' This replaces the current selection, which must still be the constant chosen from
             ' the context menu. The new value is written in quotes.
-            txt_RuleCondition.SelectedText = Chr(34) + txt_EditConstant.Text + Chr(34)
+            txt_RuleCondition.SelectedText = ControlChars.Quote + txt_EditConstant.Text + ControlChars.Quote
         End If
 
     End Sub
