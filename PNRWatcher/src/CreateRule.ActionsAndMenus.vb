@@ -101,7 +101,7 @@ Partial Public Class CreateRule
                     Dim optDoc As New Xml.XmlDocument
                     optDoc.Load("c:\pelvirio\pnr watcher\vpoptlist.xml")
                     ' This collects every Option element at any depth of the file.
-                    Dim lstNode As Xml.XmlNodeList = optDoc.SelectNodes("//" & "Option")
+                    Dim lstNode As Xml.XmlNodeList = optDoc.SelectNodes("//Option")
                     For Each opt As Xml.XmlNode In lstNode
                         cb_ActionList.Items.Add(opt.InnerText)
                     Next
@@ -173,7 +173,7 @@ Partial Public Class CreateRule
     End Sub
     Private Sub multiLineEdit_Click(sender As Object, e As EventArgs) Handles btn_MultiLine1.Click, btn_MultiLine2.Click, btn_MultiLine3.Click
         Dim ed As New MultiLineEditor
-        Select Case CStr(sender.Name.Substring(sender.Name.Length - 1))
+        Select Case sender.Name.Substring(sender.Name.Length - 1)
             Case Is = "1"
                 ' Stored arguments hold line breaks as the literal four characters \r\n, since VB
                 ' strings do not interpret escapes. They become real CR LF pairs for editing and
@@ -303,7 +303,7 @@ Partial Public Class CreateRule
             ' A condition that is empty or ends in a conjunction needs a field next, so And/Or
             ' stay off. Otherwise And/Or are offered to extend it. In both cases Add waits for a
             ' field to be chosen.
-            If txt_RuleCondition.Text.TrimEnd(CType(" ", Char)).EndsWith("and") Or txt_RuleCondition.Text.TrimEnd(CType(" ", Char)).EndsWith("or") Or txt_RuleCondition.Text = "" Then
+            If txt_RuleCondition.Text.TrimEnd(" "c).EndsWith("and") Or txt_RuleCondition.Text.TrimEnd(" "c).EndsWith("or") Or txt_RuleCondition.Text = "" Then
                 btn_Add.Enabled = False
                 btn_And.Enabled = False
                 btn_Or.Enabled = False

@@ -254,10 +254,10 @@ Partial Public Class CreateRule
                     txt_ActionArg.Text = ActionArgs(0)
                     ' Flags are matched by substring, so a second part holding both words ticks
                     ' both boxes.
-                    If ActionArgs(1).ToString.Contains("Maximised") Then
+                    If ActionArgs(1).Contains("Maximised") Then
                         chkOpenMaximised.Checked = True
                     End If
-                    If ActionArgs(1).ToString.Contains("ToScreen") Then
+                    If ActionArgs(1).Contains("ToScreen") Then
                         chkToScreen.Checked = True
                     End If
                 Else
@@ -273,7 +273,7 @@ Partial Public Class CreateRule
                     txt_ActionAppArgs.Text = ActionArgs(1)
                 End If
                 If ActionArgs.Length > 2 Then
-                    If ActionArgs(2).ToString.Contains("Maximised") Then
+                    If ActionArgs(2).Contains("Maximised") Then
                         chkOpenMaximised.Checked = True
                     End If
                 End If
@@ -353,9 +353,7 @@ Partial Public Class CreateRule
             tv_XML.Nodes.Clear()
             'add the top element into node
             tv_XML.Nodes.Add(New TreeNode(xmlDoc.DocumentElement.Name))
-            Dim tNode As New TreeNode
-            ' The new node above is replaced at once by the root node just added.
-            tNode = tv_XML.Nodes(0)
+            Dim tNode As TreeNode = tv_XML.Nodes(0)
             inputNode = xmlDoc.DocumentElement
             AddNode(inputNode, tNode)
 
@@ -537,7 +535,7 @@ Partial Public Class CreateRule
                             words(counter).StartsWith("[m") Or
                             words(counter) = "]" Or
                             words(counter - 1).EndsWith("))"))
-                        attribute = attribute.TrimEnd(CType(" ", Char)) 'get rid of the last space
+                        attribute = attribute.TrimEnd(" "c) 'get rid of the last space
                         ' Step back so the For loop's increment lands on the token that stopped
                         ' the gathering.
                         counter -= 1

@@ -199,7 +199,7 @@ Partial Public Class CreateRule
                         Try
                             ' Matching against an empty string forces the pattern to be parsed, so
                             ' bad syntax throws here and the result is never used.
-                            Dim match_trig = System.Text.RegularExpressions.Regex.Match("", trig)
+                            System.Text.RegularExpressions.Regex.Match("", trig)
                         Catch ex As Exception
                             MessageBox.Show($"The trigger {trig} has an invalid regular expression syntax, please correct and try again",
                                             "Invalid Trigger", MessageBoxButtons.OK, MessageBoxIcon.Error)
